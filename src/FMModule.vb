@@ -20,11 +20,11 @@ Partial Module FMModule
             ' Creation and removal share one code path. Swapping the old and new nationality codes
             ' makes the same passes move cities, clubs and players back.
             If flag = True Then
-                new_nat = &HD1
-                old_nat = &H21
-            Else
                 new_nat = &H21
                 old_nat = &HD1
+            Else
+                new_nat = &HD1
+                old_nat = &H21
             End If
             insert_text_to_list(path + "\Data\Patchers\Montenegrin cities.txt", cities_array)
 
@@ -267,8 +267,8 @@ Partial Module FMModule
             natar(loc + 273) = 0
             natar(loc + 274) = 0
             natar(loc + 275) = 0
-            ' loc+276 receives 209, the same value as the &HD1 code that create_montenegro passes
-            ' as the new nationality when flag is True.
+            ' loc+276 receives 209, the same value as the &HD1 code (Yugoslavia) that
+            ' create_montenegro passes as the old nationality when flag is True.
             natar(loc + 276) = 209
             natar(loc + 277) = 0
             natar(loc + 278) = 0
@@ -667,6 +667,222 @@ Partial Module FMModule
             rename(exear, 6163780, "NY/NJ Metrostars")
             rename_mls(clubar, clubstr.IndexOf("Red Bull New York"), "NY/NJ Metrostars", "Red Bull New York".Length)
         End If
+        Return 0
+    End Function
+
+    Function Leagues_names_changes(ByVal exear() As Byte, ByVal ccar() As Byte, ByVal flag As Boolean) As Integer
+        Dim ccchar(ccar.Length - 1) As Char
+        fill_chars(ccar, ccchar)
+        Dim ccstr As String = New String(ccchar)
+        If flag = True Then
+            rename(exear, &H5DBE30, "Scottish Premier League")
+            rename_mls(ccar, ccstr.IndexOf("Scottish Premier Division"), "Scottish Premier League", "Scottish Premier Division".Length)
+        Else
+            rename(exear, &H5DBE30, "Scottish Premier Division")
+            rename_mls(ccar, ccstr.IndexOf("Scottish Premier League"), "Scottish Premier Division", "Scottish Premier League".Length)
+        End If
+        Return 0
+    End Function
+
+    Function points_deduction(ByVal exear() As Byte, ByVal flag As Boolean) As Integer
+        If flag = True Then
+            overwrite(exear, &H1542A8, &H50)
+        Else
+            overwrite(exear, &H1542A8, &H56)
+        End If
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' The bytes this switch changes are not known, so it changes nothing.
+    ''' </summary>
+    Function brazilian_tv_rights(ByVal exear() As Byte, ByVal flag As Boolean) As Integer
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' The bytes this switch changes are not known, so it changes nothing.
+    ''' </summary>
+    Function Argentinian_tv_rights(ByVal exear() As Byte, ByVal flag As Boolean) As Integer
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' The bytes this switch changes are not known, so it changes nothing.
+    ''' </summary>
+    Function world_cup_fix(ByVal exear() As Byte, ByVal flag As Boolean) As Integer
+        Return 0
+    End Function
+
+    Function overwrite(ByVal array() As Byte, ByVal offset As Integer, ByVal value As Byte) As Integer
+        array(offset) = value
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Text fields are one byte a character (Latin-1), ended by a 0 byte.
+    ''' </summary>
+    Function rename(ByVal array() As Byte, ByVal offset As Integer, ByVal text As String) As Integer
+        For i As Integer = 0 To text.Length - 1
+            array(offset + i) = CByte(AscW(text(i)))
+        Next
+        array(offset + text.Length) = 0
+        Return 0
+    End Function
+
+    Function retrieve_name(ByVal offset As Integer, ByVal array() As Byte) As String
+        Dim name As String = ""
+        Do While array(offset) <> 0
+            name = name & ChrW(array(offset))
+            offset = offset + 1
+        Loop
+        Return name
+    End Function
+
+    ''' <summary>
+    ''' A position below 0 means the old name was not found, and nothing changes.
+    ''' </summary>
+    Function rename_mls(ByVal array() As Byte, ByVal position As Integer, ByVal text As String, ByVal old_length As Integer) As Integer
+        If position >= 0 Then
+            rename(array, position, text)
+            For i As Integer = text.Length + 1 To old_length - 1
+                array(position + i) = 0
+            Next
+        End If
+        Return 0
+    End Function
+
+    Function fill_array(ByVal file As System.IO.FileInfo, ByVal array() As Byte) As Integer
+        Dim bytes() As Byte = System.IO.File.ReadAllBytes(file.FullName)
+        System.Array.Copy(bytes, array, bytes.Length)
+        Return 0
+    End Function
+
+    Function write_array(ByVal file As System.IO.FileInfo, ByVal array() As Byte) As Integer
+        Using stream As New System.IO.FileStream(file.FullName, System.IO.FileMode.Open)
+            stream.Write(array, 0, file.Length)
+        End Using
+        Return 0
+    End Function
+
+    Function fill_chars(ByVal bytes() As Byte, ByVal chars() As Char) As Integer
+        For i As Integer = 0 To bytes.Length - 1
+            chars(i) = ChrW(bytes(i))
+        Next
+        Return 0
+    End Function
+
+    Function insert_text_to_list(ByVal path As String, ByVal list As ArrayList) As Integer
+        For Each line As String In System.IO.File.ReadAllLines(path)
+            If line <> "" Then
+                list.Add(line)
+            End If
+        Next
+        Return 0
+    End Function
+
+    Function load_club_csv(ByVal path As String, ByVal table As DataTable) As Integer
+        table.Reset()
+        table.Columns.Add("name")
+        Dim lines As New ArrayList
+        insert_text_to_list(path, lines)
+        For Each line As String In lines
+            table.Rows.Add(line)
+        Next
+        Return 0
+    End Function
+
+    Function load_players_csv(ByVal path As String, ByVal table As DataTable) As Integer
+        table.Reset()
+        table.Columns.Add("first_name")
+        table.Columns.Add("second_name")
+        table.Columns.Add("common_name")
+        Dim lines As New ArrayList
+        insert_text_to_list(path, lines)
+        For Each line As String In lines
+            table.Rows.Add(line.Split(","c))
+        Next
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' A name file holds 60-byte records, the name at +0; a staff name id is the record's number.
+    ''' </summary>
+    Function insert_names(ByVal list As ArrayList, ByVal names() As Byte) As Integer
+        For i As Integer = 0 To names.Length \ 60 - 1
+            list.Add(retrieve_name(i * 60, names))
+        Next
+        Return 0
+    End Function
+
+    Function change_cities_nationality(ByVal cityar() As Byte, ByVal cities As ArrayList, ByVal old_nat As Integer, ByVal new_nat As Integer, ByVal count As Integer, ByVal bar As ProgressBar) As Integer
+        Dim names As New ArrayList
+        For Each name As String In cities
+            names.Add(convert_latin_letters(name))
+        Next
+        For i As Integer = 0 To count - 1
+            If BitConverter.ToInt32(cityar, i * 56 + 31) = old_nat AndAlso names.Contains(convert_latin_letters(retrieve_name(i * 56 + 4, cityar))) Then
+                System.Array.Copy(BitConverter.GetBytes(new_nat), 0, cityar, i * 56 + 31, 4)
+            End If
+            bar.Value = i + 1
+        Next
+        Return 0
+    End Function
+
+    Function change_club_nationality(ByVal clubar() As Byte, ByVal table As DataTable, ByVal old_nat As Integer, ByVal new_nat As Integer, ByVal count As Integer, ByVal bar As ProgressBar, ByRef counter As Integer) As Integer
+        Dim names As New ArrayList
+        For Each row As DataRow In table.Rows
+            names.Add(convert_latin_letters(row(0)))
+        Next
+        For i As Integer = 0 To count - 1
+            If BitConverter.ToInt32(clubar, i * 581 + 83) = old_nat AndAlso names.Contains(convert_latin_letters(retrieve_name(i * 581 + 4, clubar))) Then
+                System.Array.Copy(BitConverter.GetBytes(new_nat), 0, clubar, i * 581 + 83, 4)
+                counter = counter + 1
+            End If
+            bar.Value = i + 1
+        Next
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' A player matches a row by first and second name, or by a common name that the row has.
+    ''' </summary>
+    Function change_player_nationality(ByVal staffar() As Byte, ByVal table As DataTable, ByVal old_nat As Integer, ByVal new_nat As Integer, ByVal count As Integer, ByVal bar As ProgressBar, ByRef counter As Integer, ByVal fnames As ArrayList, ByVal snames As ArrayList, ByVal cnames As ArrayList) As Integer
+        For i As Integer = 0 To count - 1
+            Dim loc As Integer = i * 110
+            If BitConverter.ToInt32(staffar, loc + 26) = old_nat Then
+                Dim first As String = convert_latin_letters(fnames(BitConverter.ToInt32(staffar, loc + 4)))
+                Dim second As String = convert_latin_letters(snames(BitConverter.ToInt32(staffar, loc + 8)))
+                Dim common As String = ""
+                If BitConverter.ToInt32(staffar, loc + 12) >= 0 Then
+                    common = convert_latin_letters(cnames(BitConverter.ToInt32(staffar, loc + 12)))
+                End If
+                For Each row As DataRow In table.Rows
+                    If (convert_latin_letters(row(0)) = first And convert_latin_letters(row(1)) = second) Or (row(2) <> "" AndAlso convert_latin_letters(row(2)) = common) Then
+                        System.Array.Copy(BitConverter.GetBytes(new_nat), 0, staffar, loc + 26, 4)
+                        counter = counter + 1
+                        Exit For
+                    End If
+                Next
+            End If
+            bar.Value = i + 1
+        Next
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' euro.cfg names nations by their names; Yugoslavia becomes Serbia with Montenegro and back.
+    ''' </summary>
+    Function edit_euro(ByVal flag As Boolean, ByVal path As String) As Integer
+        Dim euro As String = path + "\Data\euro.cfg"
+        Dim latin As System.Text.Encoding = System.Text.Encoding.GetEncoding(28591)
+        Dim text As String = System.IO.File.ReadAllText(euro, latin)
+        If flag = True Then
+            text = text.Replace("Yugoslavia", "Serbia")
+        Else
+            text = text.Replace("Serbia", "Yugoslavia")
+        End If
+        System.IO.File.WriteAllText(euro, text, latin)
         Return 0
     End Function
 End Module

@@ -11,7 +11,7 @@ Public Class Form1
     ''' VB array bounds are upper indexes, so each buffer holds one byte more than its file.
     ''' </summary>
     Public exear(exe.Length) As Byte
-    Public club As New FileInfo(Open_file.Path.Text & "\Data\Club.dat")
+    Public club As New FileInfo(Open_file.Path.Text & "\Data\club.dat")
     Public clubar(club.Length) As Byte
     Public cc As New FileInfo(Open_file.Path.Text & "\Data\club_comp.dat")
     Public ccar(cc.Length) As Byte

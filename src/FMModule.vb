@@ -848,6 +848,10 @@ Partial Module FMModule
     ''' A player matches a row by first and second name, or by a common name that the row has.
     ''' </summary>
     Function change_player_nationality(ByVal staffar() As Byte, ByVal table As DataTable, ByVal old_nat As Integer, ByVal new_nat As Integer, ByVal count As Integer, ByVal bar As ProgressBar, ByRef counter As Integer, ByVal fnames As ArrayList, ByVal snames As ArrayList, ByVal cnames As ArrayList) As Integer
+        Dim rows(table.Rows.Count - 1)() As String
+        For r As Integer = 0 To rows.Length - 1
+            rows(r) = New String() {convert_latin_letters(table.Rows(r)(0)), convert_latin_letters(table.Rows(r)(1)), convert_latin_letters(table.Rows(r)(2))}
+        Next
         For i As Integer = 0 To count - 1
             Dim loc As Integer = i * 110
             If BitConverter.ToInt32(staffar, loc + 26) = old_nat Then
@@ -857,8 +861,8 @@ Partial Module FMModule
                 If BitConverter.ToInt32(staffar, loc + 12) >= 0 Then
                     common = convert_latin_letters(cnames(BitConverter.ToInt32(staffar, loc + 12)))
                 End If
-                For Each row As DataRow In table.Rows
-                    If (convert_latin_letters(row(0)) = first And convert_latin_letters(row(1)) = second) Or (row(2) <> "" AndAlso convert_latin_letters(row(2)) = common) Then
+                For Each row As String() In rows
+                    If (row(0) = first And row(1) = second) Or (row(2) <> "" AndAlso row(2) = common) Then
                         System.Array.Copy(BitConverter.GetBytes(new_nat), 0, staffar, loc + 26, 4)
                         counter = counter + 1
                         Exit For

@@ -51,17 +51,20 @@ Public Class Form1
         Leagues_names_changes(exear, ccar, league_names_cbx.Checked)
         B_teams_changes(exear, B_teams.Checked)
         MLS_teams_names_changes(exear, clubar, clubstr, MLS_names.Checked)
+        fill_chars(clubar, clubchar)
+        clubstr = New String(clubchar)
         player_restrictions_changes(exear, foreign_restrictions.Checked)
 
         subs_changes(exear, subs_cbx.Checked)
         points_deduction(exear, Deduction_cbx.Checked)
         fixture_dates(exear, Fixture_date_cbx.Checked)
 
-        ' Montenegro is only added or removed when the box differs from the state found at load.
+        ' Montenegro is only added or removed when the box differs from the state the files hold.
         ' This avoids adding it twice or removing it when absent.
         If montenegro_was_checked <> Montenegro_cbx.Checked Then
             create_montenegro(natar, nat_clubar, exear, Montenegro_cbx.Checked, Loading, Loading.ProgressBar, Save.Tag, Dialog1, Dialog1.error_lbl, cityar, indxar, clubar, fnamear, snamear, cnamear, staffar)
         End If
+        montenegro_was_checked = (retrieve_name(&H5D9CFC, exear) = "Montenegro")
         move_australia(natar, Australia_cbx.Checked)
 
         ' Always applied, after every other exe change.
@@ -182,16 +185,19 @@ Public Class Form1
         Leagues_names_changes(exear, ccar, False)
         B_teams_changes(exear, False)
         MLS_teams_names_changes(exear, clubar, clubstr, False)
+        fill_chars(clubar, clubchar)
+        clubstr = New String(clubchar)
         player_restrictions_changes(exear, False)
 
         subs_changes(exear, False)
         points_deduction(exear, False)
         fixture_dates(exear, False)
 
-        ' Removal runs only if Montenegro was detected at load.
+        ' Removal runs only if the files hold Montenegro.
         If montenegro_was_checked = True Then
             create_montenegro(natar, nat_clubar, exear, False, Loading, Loading.ProgressBar, Save.Tag, Dialog1, Dialog1.error_lbl, cityar, indxar, clubar, fnamear, snamear, cnamear, staffar)
         End If
+        montenegro_was_checked = (retrieve_name(&H5D9CFC, exear) = "Montenegro")
         move_australia(natar, False)
         world_cup_fix(exear, False)
         'write changes

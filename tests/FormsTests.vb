@@ -140,6 +140,24 @@ Public Class FormsTests
     End Sub
 
     <Fact>
+    Public Sub A_second_apply_and_an_uninstall_in_one_window_follow_the_files()
+        Dim folder As String = NewGame()
+        Dim files() As String = {"Data/club.dat", "Data/city.dat", "Data/staff.dat", "Data/euro.cfg"}
+        Dim before()() As Byte = Array.ConvertAll(files, Function(file) Bytes(folder, file))
+        Dim form As Form1 = OpenGame(folder)
+        form.Select_all_cbx.Checked = True
+        Assert.Equal({"Done|Changes applied"}, Dialogs(AddressOf form.Save.PerformClick))
+        Assert.Equal({"Done|Changes applied"}, Dialogs(AddressOf form.Save.PerformClick))
+        Dim nat() As Byte = Bytes(folder, "Data/nation.dat")
+        Assert.Equal({3, 4}, {BitConverter.ToInt16(nat, 33 * 290 + 134), BitConverter.ToInt32(nat, 33 * 290 + 136)})
+
+        Assert.Equal({"Done|Patch uninstalled"}, Dialogs(AddressOf form.Uninstall.PerformClick))
+        Assert.Equal(before, Array.ConvertAll(files, Function(file) Bytes(folder, file)))
+        form.Close()
+        Assert.All(Boxes(OpenGame(folder)), Sub(box) Assert.False(box.Checked))
+    End Sub
+
+    <Fact>
     Public Sub Select_all_ticks_and_clears_every_box()
         Dim form As Form1 = OpenGame(NewGame())
         form.Select_all_cbx.Checked = True

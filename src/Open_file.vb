@@ -49,9 +49,10 @@ Public Class Open_file
 
     Private Sub Browse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Browse.Click
 
-        ' The dialog result is ignored, and whatever SelectedPath holds is copied into the box.
-        Open_folder.ShowDialog()
-        Path.Text = Open_folder.SelectedPath
+        ' Only a folder the user confirms replaces the box; Cancel keeps what it holds.
+        If Open_folder.ShowDialog() = DialogResult.OK Then
+            Path.Text = Open_folder.SelectedPath
+        End If
     End Sub
 
     Private Sub Open_file_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -18,14 +18,15 @@ Public Class FMModuleTests
         table.Columns.Add("common_name")
         table.Rows.Add("Dejan", "Savićević", "")
         table.Rows.Add("Stevan", "Jovetić", "Jovetić")
-        Dim fnames As New ArrayList({"Dejan", "Stefan", "Dejan"})
-        Dim snames As New ArrayList({"Savicevic", "Jovetic", "Stankovic"})
+        table.Rows.Add("Marko", "Ţomić", "")
+        Dim fnames As New ArrayList({"Dejan", "Stefan", "Dejan", "Marko"})
+        Dim snames As New ArrayList({"Savicevic", "Jovetic", "Stankovic", "Tomic"})
         Dim cnames As New ArrayList({"Jovetic"})
         ' first name id, second name id, common name id, nation
-        Dim staffar() As Byte = Staff({0, 0, -1, 209}, {1, 1, 0, 209}, {2, 2, -1, 209}, {0, 0, -1, 11})
+        Dim staffar() As Byte = Staff({0, 0, -1, 209}, {1, 1, 0, 209}, {2, 2, -1, 209}, {0, 0, -1, 11}, {3, 3, -1, 209})
         Dim counter As Integer = 0
-        change_player_nationality(staffar, table, 209, 33, 4, New ProgressBar With {.Maximum = 4}, counter, fnames, snames, cnames)
-        Assert.Equal(2, counter)
-        Assert.Equal({33, 33, 209, 11}, {BitConverter.ToInt32(staffar, 26), BitConverter.ToInt32(staffar, 136), BitConverter.ToInt32(staffar, 246), BitConverter.ToInt32(staffar, 356)})
+        change_player_nationality(staffar, table, 209, 33, 5, New ProgressBar With {.Maximum = 5}, counter, fnames, snames, cnames)
+        Assert.Equal(3, counter)
+        Assert.Equal({33, 33, 209, 11, 33}, {BitConverter.ToInt32(staffar, 26), BitConverter.ToInt32(staffar, 136), BitConverter.ToInt32(staffar, 246), BitConverter.ToInt32(staffar, 356), BitConverter.ToInt32(staffar, 466)})
     End Sub
 End Class

@@ -21,7 +21,7 @@ Partial Class Form1
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form1))
         Me.Save = New System.Windows.Forms.Button
-        Me.CheckBox1 = New System.Windows.Forms.CheckBox
+        Me.league_structures_cbx = New System.Windows.Forms.CheckBox
         Me.Uninstall = New System.Windows.Forms.Button
         Me.league_names_cbx = New System.Windows.Forms.CheckBox
         Me.foreign_restrictions = New System.Windows.Forms.CheckBox
@@ -44,18 +44,18 @@ Partial Class Form1
         Me.Save.Text = "Apply"
         Me.Save.UseVisualStyleBackColor = True
         '
-        'CheckBox1
+        'league_structures_cbx
         '
-        Me.CheckBox1.AutoSize = True
-        Me.CheckBox1.Checked = True
-        Me.CheckBox1.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckBox1.Enabled = False
-        Me.CheckBox1.Location = New System.Drawing.Point(30, 40)
-        Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.Size = New System.Drawing.Size(143, 17)
-        Me.CheckBox1.TabIndex = 10
-        Me.CheckBox1.Text = "Modify league structures"
-        Me.CheckBox1.UseVisualStyleBackColor = True
+        Me.league_structures_cbx.AutoSize = True
+        Me.league_structures_cbx.Checked = True
+        Me.league_structures_cbx.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.league_structures_cbx.Enabled = False
+        Me.league_structures_cbx.Location = New System.Drawing.Point(30, 40)
+        Me.league_structures_cbx.Name = "league_structures_cbx"
+        Me.league_structures_cbx.Size = New System.Drawing.Size(143, 17)
+        Me.league_structures_cbx.TabIndex = 10
+        Me.league_structures_cbx.Text = "Modify league structures"
+        Me.league_structures_cbx.UseVisualStyleBackColor = True
         '
         'Uninstall
         '
@@ -182,7 +182,7 @@ Partial Class Form1
         Me.Controls.Add(Me.foreign_restrictions)
         Me.Controls.Add(Me.league_names_cbx)
         Me.Controls.Add(Me.Uninstall)
-        Me.Controls.Add(Me.CheckBox1)
+        Me.Controls.Add(Me.league_structures_cbx)
         Me.Controls.Add(Me.Save)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "Form1"
@@ -193,7 +193,7 @@ Partial Class Form1
 
     End Sub
     Friend WithEvents Save As System.Windows.Forms.Button
-    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents league_structures_cbx As System.Windows.Forms.CheckBox
     Friend WithEvents Uninstall As System.Windows.Forms.Button
     Friend WithEvents league_names_cbx As System.Windows.Forms.CheckBox
     Friend WithEvents foreign_restrictions As System.Windows.Forms.CheckBox

@@ -12,7 +12,7 @@ Public Class Open_file
         Else
             Dim club As FileInfo = New FileInfo(Path.Text + "\Data\club.dat")
             Dim cm0102 As FileInfo = New FileInfo(Path.Text + "\cm0102.exe")
-            Dim club_id_list As FileInfo = New FileInfo(Path.Text + "\Data\club_comp.dat")
+            Dim club_comp As FileInfo = New FileInfo(Path.Text + "\Data\club_comp.dat")
             Dim nation As FileInfo = New FileInfo(Path.Text + "\Data\nation.dat")
             Dim nat_club As FileInfo = New FileInfo(Path.Text + "\Data\nat_club.dat")
             Dim city As FileInfo = New FileInfo(Path.Text + "\Data\city.dat")
@@ -24,11 +24,11 @@ Public Class Open_file
             Dim common_names As FileInfo = New FileInfo(Path.Text + "\Data\common_names.dat")
 
             ' All twelve files must exist, and And evaluates every check.
-            If staff.Exists = True And first_names.Exists = True And second_names.Exists = True And common_names.Exists = True And cm0102.Exists And club_id_list.Exists And club.Exists And nation.Exists And nat_club.Exists And city.Exists = True And index.Exists = True And euro.Exists = True Then
+            If staff.Exists = True And first_names.Exists = True And second_names.Exists = True And common_names.Exists = True And cm0102.Exists And club_comp.Exists And club.Exists And nation.Exists And nat_club.Exists And city.Exists = True And index.Exists = True And euro.Exists = True Then
                 ' Only these eight files get read-only cleared; index.dat and the name files are
                 ' only checked for presence.
                 cm0102.IsReadOnly = False
-                club_id_list.IsReadOnly = False
+                club_comp.IsReadOnly = False
                 club.IsReadOnly = False
                 nation.IsReadOnly = False
                 nat_club.IsReadOnly = False

@@ -1,9 +1,9 @@
 Partial Module FMModule
     Function create_montenegro(ByVal natar() As Byte, ByVal nat_clubar() As Byte, ByVal exear() As Byte, ByVal flag As Boolean, ByVal loading As Form, ByVal bar As ProgressBar, ByVal path As String, ByVal dialog As Form, ByVal dialog_lbl As Label, ByVal cityar() As Byte, ByVal indxar() As Byte, ByVal clubar() As Byte, ByVal fnamear() As Byte, ByVal snamear() As Byte, ByVal cnamear() As Byte, ByVal staffar() As Byte) As Integer
 
-        Dim city_info As System.IO.FileInfo = New System.IO.FileInfo(path + "\Data\Patchers\All Montenegrin.csv")
+        Dim player_info As System.IO.FileInfo = New System.IO.FileInfo(path + "\Data\Patchers\All Montenegrin.csv")
         Dim club_info As System.IO.FileInfo = New System.IO.FileInfo(path + "\Data\Patchers\Montenegro clubs.txt")
-        Dim player_info As System.IO.FileInfo = New System.IO.FileInfo(path + "\Data\Patchers\Montenegrin cities.txt")
+        Dim city_info As System.IO.FileInfo = New System.IO.FileInfo(path + "\Data\Patchers\Montenegrin cities.txt")
 
         ' All three patcher files must exist before any array is touched. Otherwise only the error
         ' dialog is shown and nothing changes. The function returns 0 on both paths, so a caller
@@ -15,7 +15,7 @@ Partial Module FMModule
 
             ' The count is read as a little-endian Int32 from a fixed offset in the index data. It
             ' bounds the city pass and also sets the progress bar maximum.
-            Dim loc As Integer = BitConverter.ToInt32(indxar, 800) 'Indexes begining of the cities in the city file
+            Dim count As Integer = BitConverter.ToInt32(indxar, 800) 'number of cities in the city file
             Dim new_nat, old_nat As Integer
             ' Creation and removal share one code path. Swapping the old and new nationality codes
             ' makes the same passes move cities, clubs and players back.
@@ -31,17 +31,17 @@ Partial Module FMModule
             ' The bar is reset before each pass because Maximum changes to that pass's count.
             loading.Text = "Changing cities nationality"
             bar.Minimum = 0
-            bar.Maximum = loc
+            bar.Maximum = count
             bar.Value = 0
             loading.Show()
-            change_cities_nationality(cityar, cities_array, old_nat, new_nat, loc, bar)
+            change_cities_nationality(cityar, cities_array, old_nat, new_nat, count, bar)
 
             ' This is the club count at offset 63. Like the city count, it bounds both the club
             ' pass and the bar.
-            loc = BitConverter.ToInt32(indxar, 63)
+            count = BitConverter.ToInt32(indxar, 63)
             loading.Text = "Changing clubs nationality"
             bar.Minimum = 0
-            bar.Maximum = loc
+            bar.Maximum = count
             bar.Value = 0
 
             Dim tbl_clubs As DataTable = New DataTable
@@ -51,37 +51,37 @@ Partial Module FMModule
             ' clubs_counter starts at 0 and is later written into the nation record as the new
             ' nation's club total. That means the club pass must run before
             ' create_montenegro_nation.
-            change_club_nationality(clubar, tbl_clubs, old_nat, new_nat, loc, bar, clubs_counter)
+            change_club_nationality(clubar, tbl_clubs, old_nat, new_nat, count, bar, clubs_counter)
 
-            edit_euro(flag, path) 'changes the name in euro.lnc
+            edit_euro(flag, path) 'changes the name in euro.cfg
 
             loading.Text = "Loading names"
             bar.Minimum = 0
             bar.Maximum = 3
             bar.Value = 0
-            Dim fnames_cities, snames_cities, cnames_cities As ArrayList
-            fnames_cities = New ArrayList
-            snames_cities = New ArrayList
-            cnames_cities = New ArrayList
+            Dim fnames, snames, cnames As ArrayList
+            fnames = New ArrayList
+            snames = New ArrayList
+            cnames = New ArrayList
 
             ' The three name lists are filled before the player pass because
             ' change_player_nationality takes them as arguments.
-            insert_names(fnames_cities, fnamear)
+            insert_names(fnames, fnamear)
             bar.Value = bar.Value + 1
-            insert_names(snames_cities, snamear)
+            insert_names(snames, snamear)
             bar.Value = bar.Value + 1
-            insert_names(cnames_cities, cnamear)
+            insert_names(cnames, cnamear)
 
-            loc = BitConverter.ToInt32(indxar, 532)
+            count = BitConverter.ToInt32(indxar, 532)
             bar.Minimum = 0
-            bar.Maximum = loc
+            bar.Maximum = count
             bar.Value = 0
 
             loading.Text = "Changing players nationality"
             ' The player CSV is loaded into the same tbl_clubs table that the club pass used.
             load_players_csv(path + "\Data\Patchers\All Montenegrin.csv", tbl_clubs)
             Dim players_counter As Integer = 0
-            change_player_nationality(staffar, tbl_clubs, old_nat, new_nat, loc, bar, players_counter, fnames_cities, snames_cities, cnames_cities)
+            change_player_nationality(staffar, tbl_clubs, old_nat, new_nat, count, bar, players_counter, fnames, snames, cnames)
 
             loading.Text = "Creating Montenegro"
             bar.Maximum = 2
@@ -449,15 +449,15 @@ Partial Module FMModule
     ''' the exact inverse of the other, so repeated toggling returns to the start state.
     ''' </summary>
     Function move_australia(ByVal natar() As Byte, ByVal flag As Boolean) As Integer
-        Dim natar_loc As Integer = 3190
+        Dim australia_loc As Integer = 3190
         Dim euro_loc As Integer = 54230
         Dim changes_loc As Integer = 35960
 
         If flag = True Then
-            natar(natar_loc + 113) = 1 'sea the first nation strength level
-            natar(natar_loc + 114) = 0 'sea 
-            natar(natar_loc + 115) = 0 'sea 
-            natar(natar_loc + 116) = 0 'sea
+            natar(australia_loc + 113) = 1 'sea the first nation strength level
+            natar(australia_loc + 114) = 0 'sea 
+            natar(australia_loc + 115) = 0 'sea 
+            natar(australia_loc + 116) = 0 'sea
             natar(euro_loc + 113) = 4 'setting the second nation star level
             natar(euro_loc + 114) = 0 'setting
             natar(euro_loc + 115) = 0 'setting
@@ -468,10 +468,10 @@ Partial Module FMModule
             natar(changes_loc + 115) = 255
             natar(changes_loc + 116) = 255
         Else
-            natar(natar_loc + 113) = 4 'setting the first nation star level
-            natar(natar_loc + 114) = 0 'setting
-            natar(natar_loc + 115) = 0 'setting
-            natar(natar_loc + 116) = 0 'setting
+            natar(australia_loc + 113) = 4 'setting the first nation star level
+            natar(australia_loc + 114) = 0 'setting
+            natar(australia_loc + 115) = 0 'setting
+            natar(australia_loc + 116) = 0 'setting
             natar(euro_loc + 113) = 254 'sea the first nation strength level
             natar(euro_loc + 114) = 255 'sea 
             natar(euro_loc + 115) = 255 'sea 

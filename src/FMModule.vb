@@ -106,7 +106,6 @@ Partial Module FMModule
         ' the game name 52 bytes later at +56. The same 52-byte gap separates 19177/19229 and
         ' 143511/143563 in nat_clubar, and 9848/9900 in ccar.
         Dim loc As Integer = 9570
-        bytes = Nothing
 
         ' Every offset written in this branch is also written in the removal branch, including the
         ' renames. Keep the two branches symmetric, or removal leaves Montenegrin values behind.
@@ -165,18 +164,18 @@ Partial Module FMModule
             natar(loc + 133) = 6
             ' Only the low two bytes of the club count are stored at loc+134, so a count above
             ' 65535 wraps. Players get four bytes just below.
-            bytes = BitConverter.GetBytes(CInt(clubs_counter))
+            bytes = BitConverter.GetBytes(clubs_counter)
             natar(loc + 134) = bytes(0)
             natar(loc + 135) = bytes(1) 'setting the number of clubs
 
             ' The global club total is read as Int16 and written back as two bytes, so it must
             ' stay within 0 to 32767. For example, a total of 1200 minus 40 moved clubs gives
             ' 1160, written as bytes 0x88, 0x04.
-            bytes = BitConverter.GetBytes(CInt(BitConverter.ToInt16(natar, 60744) - clubs_counter))
+            bytes = BitConverter.GetBytes(BitConverter.ToInt16(natar, 60744) - clubs_counter)
             natar(60744) = bytes(0)
             natar(60745) = bytes(1) 'substracting the number of clubs from flobal number of clubs
 
-            bytes = BitConverter.GetBytes(CInt(players_counter))
+            bytes = BitConverter.GetBytes(players_counter)
             natar(loc + 136) = bytes(0)
             natar(loc + 137) = bytes(1)
             natar(loc + 138) = bytes(2)
@@ -185,7 +184,7 @@ Partial Module FMModule
             ' The global player total at 60746 is a four-byte Int32. Moved players are taken out
             ' here and added back in the removal branch, so creating and then removing the nation
             ' leaves the total unchanged.
-            bytes = BitConverter.GetBytes(CInt(BitConverter.ToInt32(natar, 60746) - players_counter))
+            bytes = BitConverter.GetBytes(BitConverter.ToInt32(natar, 60746) - players_counter)
             natar(60746) = bytes(0)
             natar(60747) = bytes(1)
             natar(60748) = bytes(2)
@@ -281,10 +280,10 @@ Partial Module FMModule
             ' Removal adds the counts back before the nation record is cleared. The counters must
             ' equal the ones used at creation, or the global club and player totals drift with
             ' every toggle.
-            bytes = BitConverter.GetBytes(CInt(BitConverter.ToInt16(natar, 60744) + clubs_counter))
+            bytes = BitConverter.GetBytes(BitConverter.ToInt16(natar, 60744) + clubs_counter)
             natar(60744) = bytes(0)
             natar(60745) = bytes(1)
-            bytes = BitConverter.GetBytes(CInt(BitConverter.ToInt32(natar, 60746) + players_counter))
+            bytes = BitConverter.GetBytes(BitConverter.ToInt32(natar, 60746) + players_counter)
             natar(60746) = bytes(0)
             natar(60747) = bytes(1)
             natar(60748) = bytes(2)
